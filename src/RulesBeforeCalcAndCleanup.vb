@@ -89,7 +89,7 @@ Module RulesBeforeCalcAndCleanup
             Dim dialogBox As New sysMsgBox
             dialogBox.textHeader = getTranslation("109") & " " & programTitle
             dialogBox.textMessage = getTranslation("100")
-            dialogBox.someImage = Image.FromFile(pathToProgramLogo)
+            dialogBox.someImage = Image.FromFile(pathToProgramLogo.Replace("\", "/"))
             dialogBox.button1text = getTranslation("108")
             dialogBox.button2text = getTranslation("107")
             dialogBox.button2show = True

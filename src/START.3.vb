@@ -245,7 +245,7 @@ Partial Public Class Start
 
 		resetGrandTotals()
 
-		preCalcWait.Image = System.Drawing.Image.FromFile(imagesFolder & "\" & "preview.gif")
+		preCalcWait.Image = System.Drawing.Image.FromFile((imagesFolder & "\" & "preview.gif").Replace("\", "/"))
 		grandTotalsLabelOnDashboard.Text = "0"
 		recalcLink.Visible = False
 
@@ -267,7 +267,7 @@ Partial Public Class Start
 			UID_Wurmurder = readINI("GENERAL", "UID", item, "000")
 
 			WM_pic = wurmurder.Controls.Item("img" & UID_Wurmurder)
-			WM_pic.Image = System.Drawing.Image.FromFile(imagesFolder & "\" & "processingPluginWM.gif")
+			WM_pic.Image = System.Drawing.Image.FromFile((imagesFolder & "\" & "processingPluginWM.gif").Replace("\", "/"))
 			' Stops giveTotals4tab from replacing the processing icon of the plugin that is being
 			' counted. It is cleared before the final giveTotals4tab so the icon gets updated.
 			dontUpdateThisWurmurderIconUID = UID_Wurmurder

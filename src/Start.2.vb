@@ -180,12 +180,12 @@ Partial Public Class Start
 
         ' Image.FromFile throws if a file is missing from the images folder, and nothing in this
         ' method catches it.
-        AllDonePicture.Image = Image.FromFile(detection.imagesFolder & "\allDone.png")
-        brandingImage.Image = Image.FromFile(detection.imagesFolder & "\logo120.png")
-        brandImage.Image = Image.FromFile(detection.imagesFolder & "\logo300.png")
-        PictureBox1.Image = Image.FromFile(detection.imagesFolder & "\prize200.png")
-        tabBoxLeft.BackgroundImage = Image.FromFile(detection.imagesFolder & "\logoA.png")
-        Panel2.BackgroundImage = Image.FromFile(detection.imagesFolder & "\logoB.png")
+        AllDonePicture.Image = Image.FromFile((detection.imagesFolder & "\allDone.png").Replace("\", "/"))
+        brandingImage.Image = Image.FromFile((detection.imagesFolder & "\logo120.png").Replace("\", "/"))
+        brandImage.Image = Image.FromFile((detection.imagesFolder & "\logo300.png").Replace("\", "/"))
+        PictureBox1.Image = Image.FromFile((detection.imagesFolder & "\prize200.png").Replace("\", "/"))
+        tabBoxLeft.BackgroundImage = Image.FromFile((detection.imagesFolder & "\logoA.png").Replace("\", "/"))
+        Panel2.BackgroundImage = Image.FromFile((detection.imagesFolder & "\logoB.png").Replace("\", "/"))
 
         updateAvailableLabel.Text = ""
         ' Only values 2 and 3 show a message; any other value leaves the label empty.
@@ -346,7 +346,7 @@ Partial Public Class Start
                 sSave("Promo15years", getUnixTime(System.DateTime.UtcNow))
                 valueOfTheAdv = True
                 Label4.Text = getTranslation("156")
-                promoImageBox.Image = Image.FromFile(detection.imagesFolder & "\promo360-15years.png")
+                promoImageBox.Image = Image.FromFile((detection.imagesFolder & "\promo360-15years.png").Replace("\", "/"))
                 panelShow(panelPromo, Me)
             End If
         End If

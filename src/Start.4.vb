@@ -96,7 +96,7 @@ Partial Public Class Start
 
             ' Each plugin .ini needs a .png of the same name beside it. Image.FromFile throws
             ' otherwise.
-            cleanedIcon.Image = Image.FromFile(fileNAME.Replace(".ini", ".png"))
+            cleanedIcon.Image = Image.FromFile(fileNAME.Replace(".ini", ".png").Replace("\", "/"))
             cleanedProgram.Text = readINI("GENERAL", "TITLE", fileNAME, "???")
             cleanedArea.Text = getTranslation("123")
             Application.DoEvents()

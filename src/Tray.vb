@@ -109,12 +109,12 @@ Public Class Tray
     Private Sub ReBuildPopupMenu()
         ContextMenuStrip1.Items.Clear()
         ContextMenuStrip1.Items.Clear()
-        ContextMenuStrip1.Items.Add(getTranslation("169"), Image.FromFile((imagesFolder & "\menu-minus.png")), AddressOf exitTRAY)
+        ContextMenuStrip1.Items.Add(getTranslation("169"), Image.FromFile((imagesFolder & "\menu-minus.png").Replace("\", "/")), AddressOf exitTRAY)
 
-        ContextMenuStrip1.Items.Add(getTranslation("C009"), Image.FromFile(imagesFolder & "\menu-about.png"), AddressOf startAboutWindow)
-        ContextMenuStrip1.Items.Add(getTranslation("C008"), Image.FromFile(imagesFolder & "\menu-updates.png"), AddressOf startUpdatesCheck)
+        ContextMenuStrip1.Items.Add(getTranslation("C009"), Image.FromFile((imagesFolder & "\menu-about.png").Replace("\", "/")), AddressOf startAboutWindow)
+        ContextMenuStrip1.Items.Add(getTranslation("C008"), Image.FromFile((imagesFolder & "\menu-updates.png").Replace("\", "/")), AddressOf startUpdatesCheck)
 
-        If softwareActivated = False Then ContextMenuStrip1.Items.Add(getTranslation("C010"), Image.FromFile(imagesFolder & "\menu-pro.png"), AddressOf startActivationCheck)
+        If softwareActivated = False Then ContextMenuStrip1.Items.Add(getTranslation("C010"), Image.FromFile((imagesFolder & "\menu-pro.png").Replace("\", "/")), AddressOf startActivationCheck)
 
         ContextMenuStrip1.Items.Add("-")
         Dim pluginUID, pluginTitle As String
@@ -129,18 +129,18 @@ Public Class Tray
             pluginGroupsCount = readINI("GENERAL", "GROUPS-COUNT", plugin, "0")
             pluginICON = Nothing
             Try
-                pluginICON = Image.FromFile(plugin.Replace(".ini", ".png"))
+                pluginICON = Image.FromFile(plugin.Replace(".ini", ".png").Replace("\", "/"))
             Catch ex As Exception
             End Try
             If Len(pluginTitle) > 0 And pluginICON IsNot Nothing And Int(pluginGroupsCount) > 0 Then
                 Dim nested As New ToolStripMenuItem(pluginTitle, pluginICON)
 
-                nested.DropDownItems.Add(getTranslation("190").Replace("<ycms1>", pluginTitle), Image.FromFile((imagesFolder & "\menu-search.png")))
+                nested.DropDownItems.Add(getTranslation("190").Replace("<ycms1>", pluginTitle), Image.FromFile((imagesFolder & "\menu-search.png").Replace("\", "/")))
                 ' Tags are a four-character action code followed by the plugin path. SubMenu_Click
                 ' relies on this layout.
                 nested.DropDownItems(nested.DropDownItems.Count - 1).Tag = "ACT2" & plugin
 
-                nested.DropDownItems.Add(getTranslation("195").Replace("<ycms1>", pluginTitle), Image.FromFile((imagesFolder & "\menu-delete.png")))
+                nested.DropDownItems.Add(getTranslation("195").Replace("<ycms1>", pluginTitle), Image.FromFile((imagesFolder & "\menu-delete.png").Replace("\", "/")))
                 nested.DropDownItems(nested.DropDownItems.Count - 1).Tag = "ACT4" & plugin
 
                 nested.DropDownItems.Add("-")
@@ -177,12 +177,12 @@ Public Class Tray
 
         ContextMenuStrip1.Items.Add("-")
         If sGet("DisableTurnOff", "") = "Yes" Then
-            ContextMenuStrip1.Items.Add(getTranslation("204"), Image.FromFile((imagesFolder & "\menu-off.png"))).Enabled = False
+            ContextMenuStrip1.Items.Add(getTranslation("204"), Image.FromFile((imagesFolder & "\menu-off.png").Replace("\", "/"))).Enabled = False
         Else
-            ContextMenuStrip1.Items.Add(getTranslation("204"), Image.FromFile((imagesFolder & "\menu-off.png")), AddressOf DellAllPluginsAndOff)
+            ContextMenuStrip1.Items.Add(getTranslation("204"), Image.FromFile((imagesFolder & "\menu-off.png").Replace("\", "/")), AddressOf DellAllPluginsAndOff)
         End If
-        ContextMenuStrip1.Items.Add(getTranslation("201"), Image.FromFile((imagesFolder & "\menu-delete.png")), AddressOf DelAllPlugins)
-        ContextMenuStrip1.Items.Add(getTranslation("200"), Image.FromFile((imagesFolder & "\menu-search.png")), AddressOf CalcAllPlugins)
+        ContextMenuStrip1.Items.Add(getTranslation("201"), Image.FromFile((imagesFolder & "\menu-delete.png").Replace("\", "/")), AddressOf DelAllPlugins)
+        ContextMenuStrip1.Items.Add(getTranslation("200"), Image.FromFile((imagesFolder & "\menu-search.png").Replace("\", "/")), AddressOf CalcAllPlugins)
         ContextMenuStrip1.Items.Add("-")
         ContextMenuStrip1.Items.Add(Me.Text, My.Resources.trayIdle.ToBitmap, AddressOf startAnApp)
 
