@@ -23,6 +23,8 @@ Module sysConnect
     End Function
 
     Public Function runProtocol(ByVal protocol As String) As Boolean
+        ' The dialogs come before the form's own load has found the translations.
+        If Len(Detection.imagesFolder) = 0 And protocol.StartsWith("protocol") Then detectImagesFolder()
         Select Case protocol
             Case "protocol1" : checkForUpdates()
             Case "protocol8" : purchasePRO()
