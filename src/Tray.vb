@@ -390,7 +390,8 @@ Public Class Tray
             NotifyIcon1.BalloonTipText = getTranslation("192")
             NotifyIcon1.BalloonTipIcon = ToolTipIcon.Warning
         End If
-        NotifyIcon1.ShowBalloonTip(30000)
+        ' A worker thread has no message loop to show the balloon in, so the form's thread shows it.
+        Me.Invoke(Sub() NotifyIcon1.ShowBalloonTip(30000))
     End Sub
 
     Private Sub bw_processOnAppClose(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
@@ -413,7 +414,7 @@ Public Class Tray
         Else
             NotifyIcon1.BalloonTipText = getTranslation("194")
         End If
-        NotifyIcon1.ShowBalloonTip(30000)
+        Me.Invoke(Sub() NotifyIcon1.ShowBalloonTip(30000))
     End Sub
 
     Private Sub SubMenu_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
