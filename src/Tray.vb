@@ -62,8 +62,8 @@ Public Class Tray
             DelAllPlugins()
             If sGet("AndThenQuit", "") = "Yes" Then
                 ' Waits 10 seconds after the result balloon is shown before the icon is hidden and
-                ' the process ends.
-                System.Threading.Thread.Sleep(10000)
+                ' the process ends; messages are let through meanwhile, so the balloon is drawn.
+                For w = 1 To 200 : Application.DoEvents() : System.Threading.Thread.Sleep(50) : Next
                 NotifyIcon1.Visible = False
                 Me.Dispose()
                 End
@@ -506,8 +506,9 @@ Public Class Tray
         NotifyIcon1.BalloonTipText = getTranslation("205")
         NotifyIcon1.BalloonTipIcon = ToolTipIcon.Warning
         NotifyIcon1.ShowBalloonTip(30000)
-        ' Waits 5 seconds so the balloon can be seen before shutdown starts.
-        System.Threading.Thread.Sleep(5000)
+        ' Waits 5 seconds so the balloon can be seen before shutdown starts; messages are let
+        ' through meanwhile, as the balloon is drawn by this process under Mono.
+        For w = 1 To 100 : Application.DoEvents() : System.Threading.Thread.Sleep(50) : Next
 
         Try
             ' -s shuts down, -f closes running applications without prompting, and -t 00 means no
