@@ -25,22 +25,24 @@ Public Class ConnectTests
             Url = "http://127.0.0.1:" & port & "/jupiter.pl"
             listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
             listener.Start()
-            Threading.Tasks.Task.Run(Sub()
-                                         Try
-                                             Do
-                                                 Dim ctx = listener.GetContext()
-                                                 Using reader As New StreamReader(ctx.Request.InputStream)
-                                                     SyncLock Requests
-                                                         Requests.Add(ctx.Request.RawUrl & " " & reader.ReadToEnd())
-                                                     End SyncLock
-                                                 End Using
-                                                 Dim body() As Byte = Text.Encoding.UTF8.GetBytes(Answer)
-                                                 ctx.Response.OutputStream.Write(body, 0, body.Length)
-                                                 ctx.Response.Close()
-                                             Loop
-                                         Catch
-                                         End Try
-                                     End Sub)
+            Threading.Tasks.Task.Run(AddressOf Serve)
+        End Sub
+
+        Private Sub Serve()
+            Try
+                Do
+                    Dim ctx = listener.GetContext()
+                    Using reader As New StreamReader(ctx.Request.InputStream)
+                        SyncLock Requests
+                            Requests.Add(ctx.Request.RawUrl & " " & reader.ReadToEnd())
+                        End SyncLock
+                    End Using
+                    Dim body() As Byte = Text.Encoding.UTF8.GetBytes(Answer)
+                    ctx.Response.OutputStream.Write(body, 0, body.Length)
+                    ctx.Response.Close()
+                Loop
+            Catch
+            End Try
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
@@ -56,15 +58,12 @@ Public Class ConnectTests
         Dim handled As New HashSet(Of Form)
         Dim tm As New Timer With {.Interval = 100}
         AddHandler tm.Tick, Sub()
-                                For Each f As Form In Application.OpenForms
-                                    If f.Modal And Not handled.Contains(f) Then
-                                        handled.Add(f)
-                                        seen.Add(String.Join(" / ", f.Controls.Cast(Of Control)().Where(Function(c) c.Visible And c.Text <> "").Select(Function(c) c.Text)))
-                                        answer(f)
-                                        Exit For
-                                    End If
-                                Next
-                            End Sub
+            Dim f As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal And Not handled.Contains(x))
+            If f Is Nothing Then Exit Sub
+            handled.Add(f)
+            seen.Add(String.Join(" / ", f.Controls.Cast(Of Control)().Where(Function(c) c.Visible And c.Text <> "").Select(Function(c) c.Text)))
+            answer(f)
+        End Sub
         tm.Start()
         Assert.True(sysConnect.runProtocol(protocol))
         tm.Dispose()
