@@ -120,6 +120,9 @@ Partial Public Class Start
         End If
         tracksCalcWait.Image = Nothing
         tracksViewerContent.Visible = True
+        ' The caret would stand at the end and scroll the lines' beginnings out of sight.
+        tracksViewerContent.Select(0, 0)
+        tracksViewerContent.ScrollToCaret()
     End Sub
 
     ''' <summary>
