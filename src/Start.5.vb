@@ -367,8 +367,9 @@ Partial Public Class Start
     End Sub
 
     ''' <summary>
-    ''' Runs when a pro-only box changes. Without activation, the box is forced back to unchecked
-    ''' and the executable is started with "protocol8". The flag is raised around the change because
+    ''' Runs when a pro-only box changes. Without activation, the box is forced back to its free
+    ''' state (unchecked; CheckBox3, stored inverted, checked) and the executable is started with
+    ''' "protocol8". The flag is raised around the change because
     ''' unchecking fires CheckedChanged again, which re-enters this method and would otherwise start
     ''' a second process.
     ''' </summary>
@@ -378,8 +379,10 @@ Partial Public Class Start
             ' Changes made by code (during load, or the revert below) are let through without any
             ' action.
             If ignoredCheckChanges Then Exit Sub
+            ' A change back to the free state needs no activation.
+            If proCheckbox.Checked = (proCheckbox Is CheckBox3) Then Exit Sub
             ignoredCheckChanges = True
-            proCheckbox.Checked = False
+            proCheckbox.Checked = (proCheckbox Is CheckBox3)
             ignoredCheckChanges = False
             Process.Start(Application.ExecutablePath(), "protocol8")
 

@@ -106,6 +106,7 @@ Partial Public Class Start
         tracksViewerContent.Text = ""
         tracksViewerContent.Visible = False
         tracksCalcWait.Image = Image.FromFile((imagesFolder & "\" & "preview.gif").Replace("\", "/"))
+        tracksCalcWait.Visible = True
         panelHide(panelLIST, Me)
         panelShow(panelTRACKS_VIEWER, Me)
         Application.DoEvents()
@@ -118,11 +119,10 @@ Partial Public Class Start
             ' Items are one a line; the text box needs CR LF to break them.
             tracksViewerContent.Text = passCheck.Item1.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
         End If
+        ' The image box lies over the text box's corner, so it goes once the items are there.
         tracksCalcWait.Image = Nothing
+        tracksCalcWait.Visible = False
         tracksViewerContent.Visible = True
-        ' The caret would stand at the end and scroll the lines' beginnings out of sight.
-        tracksViewerContent.Select(0, 0)
-        tracksViewerContent.ScrollToCaret()
     End Sub
 
     ''' <summary>

@@ -150,4 +150,43 @@ Public Class StartTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Settings saved by Back (Button11) come back on the next opening (Button12). Showing the
+    ''' stats again is free; only hiding them asks for PRO.
+    ''' </summary>
+    <Fact>
+    Public Sub SettingsAreSavedAndLoadedAgain()
+        Using place As New TestPlace()
+            place.Plugin("alpha", "[GENERAL]", "TITLE=Alpha", "UID=A1")
+            place.Plugin("beta", "[GENERAL]", "TITLE=Beta", "UID=B1")
+            sysCore.sSave("ShowStats", "No")
+            Dim form As New Start()
+            Run(form, "Button12_Click")
+            Assert.False(form.CheckBox3.Checked)
+            form.CheckBox3.Checked = True
+            form.CheckBox2.Checked = False
+            form.CheckBox4.Checked = True
+            form.TrackBar4.Value = 3
+            form.TextBox1.Text = "Before the cleanup"
+            form.cookieManager.Text = ".keep.example" & vbCrLf & ".also.example"
+            form.detectedListBox.SetItemChecked(form.detectedListBox.Items.IndexOf("Beta"), False)
+            Run(form, "Button11_Click")
+            Assert.Equal("", sysCore.sGet("ShowStats"))
+            Assert.Equal("No", sysCore.sGet("QuoteOfTheDay"))
+            Assert.Equal("-B1-", sysCore.sGet("DoNOTdetect"))
+
+            form = New Start()
+            Run(form, "Button12_Click")
+            Assert.True(form.CheckBox3.Checked)
+            Assert.False(form.CheckBox2.Checked)
+            Assert.True(form.CheckBox4.Checked)
+            Assert.Equal(3, form.TrackBar4.Value)
+            Assert.Equal("3 times", form.Label30.Text)
+            Assert.Equal("Before the cleanup", form.TextBox1.Text)
+            Assert.Equal({".keep.example", ".also.example"}, form.cookieManager.Lines.Where(Function(l) Len(l) > 0).ToArray())
+            Assert.False(form.detectedListBox.GetItemChecked(form.detectedListBox.Items.IndexOf("Beta")))
+            Assert.True(form.detectedListBox.GetItemChecked(form.detectedListBox.Items.IndexOf("Alpha")))
+        End Using
+    End Sub
+
 End Class
