@@ -46,6 +46,11 @@ Public Class sysMsgBox
         button1.Text = button1text
         button2.Text = button2text
         button2.Visible = button2show
+        ' Buttons widen to their captions (such as "Yes, run as administrator"), right-aligned.
+        button1.Width = Math.Max(96, TextRenderer.MeasureText(button1.Text, button1.Font).Width + 24)
+        button2.Width = Math.Max(96, TextRenderer.MeasureText(button2.Text, button2.Font).Width + 24)
+        button2.Left = Me.ClientSize.Width - 12 - button2.Width
+        button1.Left = If(button2show, button2.Left - 8, Me.ClientSize.Width - 12) - button1.Width
         textField.Visible = textfieldShow
         textField.Text = textfieldText
         checkBox.Visible = checkboxShow
