@@ -73,7 +73,7 @@ Partial Public Class Start
         Dim wmPic As New PictureBox With {.Name = "img" & uid, .Size = New Size(imgSizeInWM, imgSizeInWM), .SizeMode = PictureBoxSizeMode.Zoom, .Cursor = Cursors.Hand}
         wmPic.Location = New Point(10 + (tadashechka Mod 4) * (imgSizeInWM + 12), wurmurderOtstup + (tadashechka \ 4) * (imgSizeInWM + 12))
         wmPic.Image = loadAPPicon4wurmurder(path2plugin, imgSizeInWM, True)
-        bindToolTip(wmPic, title, "")
+        bindToolTip(wmPic, "", title)
         AddHandler wmPic.Click, AddressOf wurmurderIcon_Click
         wurmurder.Controls.Add(wmPic)
         tadashechka = tadashechka + 1
