@@ -34,12 +34,12 @@ Partial Public Class PluginEditor
     Friend WithEvents AllDescr As System.Windows.Forms.ListBox
     Friend WithEvents CheckBox10 As System.Windows.Forms.CheckBox
 
-    Private Sub Button39_Click(sender As Object, e As EventArgs)
+    Private Sub Button39_Click(sender As Object, e As EventArgs) Handles Button39.Click
         panelHide(panelAddONDELETE, Me)
         panelShow(panelCleaningOptions, Me)
     End Sub
 
-    Private Sub Button40_Click(sender As Object, e As EventArgs)
+    Private Sub Button40_Click(sender As Object, e As EventArgs) Handles Button40.Click
         Dim delComm As String = ""
         ' These checks run in sequence, so if more than one button were checked, the last match
         ' would win.
@@ -132,52 +132,52 @@ Partial Public Class PluginEditor
         End If
     End Sub
 
-    Private Sub radioDELETE1_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub radioDELETE1_CheckedChanged(sender As Object, e As EventArgs) Handles radioDELETE1.CheckedChanged
         If radioDELETE1.Checked Then showParameters("", "", "", "", "", "", "", "", "", "")
     End Sub
 
-    Private Sub radioDELETE2_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub radioDELETE2_CheckedChanged(sender As Object, e As EventArgs) Handles radioDELETE2.CheckedChanged
         ' CheckedChanged also fires on the button being unchecked. This guard keeps that event
         ' from overwriting the layout of the newly checked button.
         If Not radioDELETE2.Checked Then Exit Sub
         showParameters("Which files to include? * means all", "Which files to exclude? Say: NONE or template", "", "", "", "*", "NONE", "", "", "")
     End Sub
 
-    Private Sub radioDELETE3_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub radioDELETE3_CheckedChanged(sender As Object, e As EventArgs) Handles radioDELETE3.CheckedChanged
         If Not radioDELETE3.Checked Then Exit Sub
         showParameters("n/a, leave Y for default", "Which FOLDERS to include? * means all", "Which FOLDERS to exclude? Say: NONE or template", "Which files to include? * means all", "Which files to exclude? Say: NONE or template", "Y", "*", "NONE", "*", "NONE")
     End Sub
 
-    Private Sub radioDELETE4_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub radioDELETE4_CheckedChanged(sender As Object, e As EventArgs) Handles radioDELETE4.CheckedChanged
         If radioDELETE4.Checked Then showParameters("", "", "", "", "", "", "", "", "", "")
     End Sub
 
-    Private Sub radioDELETE5_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub radioDELETE5_CheckedChanged(sender As Object, e As EventArgs) Handles radioDELETE5.CheckedChanged
         If Not radioDELETE5.Checked Then Exit Sub
         showParameters("Keys to include? ALL or NONE", "Keys to exclude? ALL or NONE", "", "", "", "ALL", "NONE", "", "", "")
     End Sub
 
-    Private Sub radioDELETE6_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub radioDELETE6_CheckedChanged(sender As Object, e As EventArgs) Handles radioDELETE6.CheckedChanged
         If Not radioDELETE6.Checked Then Exit Sub
         showParameters("Folders to include? ALL or NONE", "Folders to exclude? ALL or NONE", "Keys to include? ALL or NONE", "Keys to exclude? ALL or NONE", "", "ALL", "NONE", "ALL", "NONE", "")
     End Sub
 
-    Private Sub radioDELETE7_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub radioDELETE7_CheckedChanged(sender As Object, e As EventArgs) Handles radioDELETE7.CheckedChanged
         If Not radioDELETE7.Checked Then Exit Sub
         showParameters("Section", "Key", "Set value (NULL means empty string)", "", "", "", "", "NULL", "", "")
     End Sub
 
-    Private Sub Button30_Click(sender As Object, e As EventArgs)
+    Private Sub Button30_Click(sender As Object, e As EventArgs) Handles Button30.Click
         Clipboard.SetText("`")
         Beep()
     End Sub
 
-    Private Sub Button41_Click(sender As Object, e As EventArgs)
+    Private Sub Button41_Click(sender As Object, e As EventArgs) Handles Button41.Click
         Clipboard.SetText("`")
         Beep()
     End Sub
 
-    Private Sub Button44_Click(sender As Object, e As EventArgs)
+    Private Sub Button44_Click(sender As Object, e As EventArgs) Handles Button44.Click
         TextBox18.Text = TextBox18.Text & "``"
     End Sub
 
@@ -212,18 +212,18 @@ Partial Public Class PluginEditor
         Next
     End Sub
 
-    Private Sub Button46_Click(sender As Object, e As EventArgs)
+    Private Sub Button46_Click(sender As Object, e As EventArgs) Handles Button46.Click
         panelHide(panelFileList, Me)
         panelShow(PanelRenameDescriptions, Me)
         loadAllDescriptions()
     End Sub
 
-    Private Sub Button47_Click(sender As Object, e As EventArgs)
+    Private Sub Button47_Click(sender As Object, e As EventArgs) Handles Button47.Click
         panelHide(PanelRenameDescriptions, Me)
         panelShow(panelFileList, Me)
     End Sub
 
-    Private Sub Button48_Click(sender As Object, e As EventArgs)
+    Private Sub Button48_Click(sender As Object, e As EventArgs) Handles Button48.Click
         If Len(TextBoxRD.Text) = 0 Then Exit Sub
         ' Label41 is empty until a title is selected, so this check stops a rename when nothing is
         ' selected.
@@ -288,11 +288,11 @@ Partial Public Class PluginEditor
         Next
     End Sub
 
-    Private Sub allDescriptions_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub allDescriptions_MouseClick(sender As Object, e As MouseEventArgs) Handles allDescriptions.MouseClick
         allDescriptionsItemSelected()
     End Sub
 
-    Private Sub AllDescr_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub AllDescr_MouseClick(sender As Object, e As MouseEventArgs) Handles AllDescr.MouseClick
         If AllDescr.SelectedIndex < 0 Then Exit Sub
         Dim items As String = AllDescr.Items(AllDescr.SelectedIndex)
         ' Header, blank and "NOTHING FOUND" rows have no " |" suffix, so clicking them does
@@ -304,16 +304,16 @@ Partial Public Class PluginEditor
         End If
     End Sub
 
-    Private Sub CheckBox10_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox10_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox10.CheckedChanged
         loadAllDescriptions()
     End Sub
 
 
-    Private Sub LinkLabel3_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel3_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
         TextBox21.Text = TextBox4.Text
     End Sub
 
-    Private Sub CheckBox9_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox9_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox9.CheckedChanged
         ' Checking CheckBox9 clears CheckBox1. Checking CheckBox1 leaves CheckBox9 unchanged.
         If CheckBox9.Checked Then CheckBox1.Checked = False
     End Sub

@@ -298,13 +298,13 @@ Partial Public Class PluginEditor
         sysCore.panelShow(panelCleaningOptions, Me)
     End Sub
 
-    Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button25.Click
         sysCore.panelHide(panelCommands, Me)
         sysCore.panelShow(panelCleaningOptions, Me)
     End Sub
 
 
-    Private Sub Button35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button35.Click
         'open panel for adding ONSELECT commands
         TextBox17.Text = ""
         radioONSELECT1.Checked = False
@@ -315,7 +315,7 @@ Partial Public Class PluginEditor
         sysCore.panelShow(panelAddONSELECT, Me)
     End Sub
 
-    Private Sub Button36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button36.Click
         'open panel for adding ONDELETE commands
         showParameters("", "", "", "", "", "", "", "", "", "")
 
@@ -334,7 +334,7 @@ Partial Public Class PluginEditor
     End Sub
 
 
-    Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
         ' With only one group listed, nothing is deleted, so this path always leaves at least one
         ' group.
         If groupsBox.Items.Count = 1 Then Exit Sub
@@ -382,13 +382,13 @@ Partial Public Class PluginEditor
         End If
     End Sub
 
-    Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         'open the plugin in the default text editor
         Dim file As String = fileListBox.Items(programsList.SelectedIndex)
         Process.Start(file)
     End Sub
 
-    Private Sub Button27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button27.Click
         'refresh the list of groups
         Dim s As Integer = (groupsBox.SelectedIndex + 1)
         loadGroups2box()
@@ -401,12 +401,12 @@ Partial Public Class PluginEditor
 
 
     '/// SECTION: CLOSE BEFORE CLEANUP ///
-    Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
         sysCore.panelHide(panelCloseBeforeCleanup, Me)
         sysCore.panelShow(panelFileList, Me)
     End Sub
 
-    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         loadList4CloseBeforeCleanup()
 
         sysCore.panelHide(panelFileList, Me)
@@ -447,7 +447,7 @@ Partial Public Class PluginEditor
         Next
     End Sub
 
-    Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button28.Click
         'save list of processes that needs to be closed
         saveList4CloseBeforeCleanup()
 
@@ -465,7 +465,7 @@ Partial Public Class PluginEditor
         MsgBox("Plugin may be processed: " & r, vbInformation + vbOKOnly, JupiterSettings.softwareTitle)
     End Sub
 
-    Private Sub Button29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button29.Click
         TextBox12.Text = ""
 
         For Each proc As Process In Process.GetProcesses
@@ -480,7 +480,7 @@ Partial Public Class PluginEditor
 
 
     '/// SECTION: NEW GROUP ///
-    Private Sub Button34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button34.Click
         ' A new group needs a title, so an empty entry adds nothing.
         If TextBox16.Text.Length = 0 Then Exit Sub
         Dim file As String = fileListBox.Items(programsList.SelectedIndex)
@@ -504,12 +504,12 @@ Partial Public Class PluginEditor
         sysCore.panelShow(panelCleaningOptions, Me)
     End Sub
 
-    Private Sub Button33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button33.Click
         sysCore.panelHide(panelAddDescription, Me)
         sysCore.panelShow(panelCleaningOptions, Me)
     End Sub
 
-    Private Sub TextBox16_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox16_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox16.TextChanged
         'search for entered string in all list fields
         ListBox2.Items.Clear()
 
@@ -568,18 +568,18 @@ Partial Public Class PluginEditor
         Next
     End Sub
 
-    Private Sub ListBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ListBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox2.Click
         If ListBox2.SelectedItem IsNot Nothing Then TextBox16.Text = ListBox2.SelectedItem.ToString
     End Sub
 
     '/// SECTION: ADD ONSELECT COMMAND ///
-    Private Sub Button37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button37.Click
         'close sectopm
         sysCore.panelHide(panelAddONSELECT, Me)
         sysCore.panelShow(panelCleaningOptions, Me)
     End Sub
 
-    Private Sub Button38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button38.Click
         Dim r As String = ""
         If radioONSELECT1.Checked Then r = "ALERT"
         ' If both options were set, ASK overrides ALERT.
