@@ -232,8 +232,9 @@ Partial Public Class PluginEditor
         sysCore.writeINI("GENERAL", "DETECTION-RULES-COUNT", "0", file)
         'the icon is the png of the same name, 80x80
         If PictureBox2.Image IsNot Nothing Then
-            Using b As New Bitmap(PictureBox2.Image, 80, 80)
-                b.Save(IO.Path.ChangeExtension(file, ".png"), Imaging.ImageFormat.Png)
+            ' Saved through a stream: GDI+ takes a file name as it is, "\" included.
+            Using b As New Bitmap(PictureBox2.Image, 80, 80), png As IO.Stream = IO.File.Create(IO.Path.ChangeExtension(file, ".png"))
+                b.Save(png, Imaging.ImageFormat.Png)
             End Using
         End If
 
@@ -258,6 +259,7 @@ Partial Public Class PluginEditor
         ' A group that is not in the list shows as none.
         ComboBox1.SelectedIndex = Math.Max(0, ComboBox1.Items.IndexOf(sysCore.readINI("GENERAL", "GROUP", file, "")))
         TextBox20.Text = sysCore.readINI("GENERAL", "REVISION", file, "")
+        TextBox20_TextChanged(Nothing, Nothing)
         chosenPNG = ""
         PictureBox4.Image = loadPNG(IO.Path.ChangeExtension(file, ".png"))
         sysCore.panelHide(panelFileList, Me)
