@@ -17,7 +17,7 @@ Public Class EditorTests
         Dim t As New Timer() With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each box As Form In Application.OpenForms
-                                   If box.GetType().Name = "MessageBoxForm" Then t.Stop() : box.DialogResult = button : Exit For
+                                   If box.GetType().Name = "MessageBoxForm" Then t.Dispose() : box.DialogResult = button : Exit For
                                Next
                            End Sub
         t.Start()
