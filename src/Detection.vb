@@ -467,7 +467,7 @@ Module Detection
         For Each row As DataRow In sqliteRows(database, "SELECT rowid, " & hostColumn & ", name, value FROM " & table).Rows
             If globalProcessingInterruptionFlag_STOP_NOW Then Exit Sub
             Dim host As String = CStr(row(1))
-            If kept.Exists(Function(domain) host.EndsWith(domain, StringComparison.OrdinalIgnoreCase)) Then Continue For
+            If kept.Exists(Function(domain) ("." & host.TrimStart("."c)).EndsWith("." & domain.TrimStart("."c), StringComparison.OrdinalIgnoreCase)) Then Continue For
             Dim rowid As Long = CLng(row(0))
             processItem(host & ": " & CStr(row(2)), Len(CStr(row(2))) + Len(CStr(If(IsDBNull(row(3)), "", row(3)))), run, Sub() sqliteExecute(database, "DELETE FROM " & table & " WHERE rowid = @p0", rowid))
         Next

@@ -610,7 +610,7 @@ Partial Class Start
         Me.deletedBytesCounter.Font = New System.Drawing.Font("Tahoma", 24.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
         Me.deletedBytesCounter.Location = New System.Drawing.Point(0, 271)
         Me.deletedBytesCounter.Name = "deletedBytesCounter"
-        Me.deletedBytesCounter.Size = New System.Drawing.Size(700, 35)
+        Me.deletedBytesCounter.Size = New System.Drawing.Size(700, 40)
         Me.deletedBytesCounter.TabIndex = 2
         Me.deletedBytesCounter.Text = "00000"
         Me.deletedBytesCounter.TextAlign = System.Drawing.ContentAlignment.TopCenter

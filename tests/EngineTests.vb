@@ -133,12 +133,14 @@ Public Class EngineTests
             SQLiteHelper.sqliteExecute(chromium, "CREATE TABLE cookies (host_key TEXT, name TEXT, value TEXT)")
             SQLiteHelper.sqliteExecute(chromium, "INSERT INTO cookies VALUES ('.kept.example', 'id', '1'), ('ads.other.example', 'track', '12345')")
             SQLiteHelper.sqliteExecute(firefox, "CREATE TABLE moz_cookies (host TEXT, name TEXT, value TEXT)")
-            SQLiteHelper.sqliteExecute(firefox, "INSERT INTO moz_cookies VALUES ('www.kept.example', 'a', 'b'), ('x.example', 'n', NULL)")
+            SQLiteHelper.sqliteExecute(firefox, "INSERT INTO moz_cookies VALUES ('www.kept.example', 'a', 'b'), ('kept.example', 'c', 'd'), ('notkept.example', 'e', 'f'), ('x.example', 'n', NULL)")
             Dim plugin As String = Group(place, "COOKIES " & chromium, "COOKIES " & firefox)
-            Assert.Equal(11L, Detection.processingONDELETEgroupX(False, Nothing, Nothing, plugin, 1).Item3)
-            Assert.Equal(11L, Detection.processingONDELETEgroupX(True, Nothing, Nothing, plugin, 1).Item4)
+            Assert.Equal(13L, Detection.processingONDELETEgroupX(False, Nothing, Nothing, plugin, 1).Item3)
+            Assert.Equal(13L, Detection.processingONDELETEgroupX(True, Nothing, Nothing, plugin, 1).Item4)
             Assert.Equal(".kept.example", SQLiteHelper.sqliteRows(chromium, "SELECT host_key FROM cookies").Rows(0)(0))
-            Assert.Equal(1, SQLiteHelper.sqliteRows(firefox, "SELECT host FROM moz_cookies").Rows.Count)
+            Dim left = SQLiteHelper.sqliteRows(firefox, "SELECT host FROM moz_cookies ORDER BY host").Rows
+            Assert.Equal(2, left.Count)
+            Assert.Equal({"kept.example", "www.kept.example"}, {CStr(left(0)(0)), CStr(left(1)(0))})
         End Using
     End Sub
 
