@@ -26,7 +26,7 @@ Module RulesBeforeCalcAndCleanup
                     If arrOfWords(0) = "CLOSE" And arrOfWords(1) = "EXE" Then
 
                         Dim typeOfAppToShutdown As String = getWordsTillTheEndOfArray(arrOfWords, 2)
-                        success = rule_CloseThisApp(autoShutDown, askShutDown, skipRunningDontTryToClose, typeOfAppToShutdown, pluginFullPath, pluginName)
+                        success = rule_CloseThisApp(autoShutDown, askShutDown, skipRunningDontTryToClose, typeOfAppToShutdown, pluginFullPath, pluginName) And success
                     End If
                 End If
 
@@ -34,7 +34,7 @@ Module RulesBeforeCalcAndCleanup
                     If arrOfWords(0) = "UNAVAILABLE" And arrOfWords(1) = "IFEXE" Then
 
                         Dim typeOfAppToShutdown As String = getWordsTillTheEndOfArray(arrOfWords, 2)
-                        success = rule_CloseThisApp(autoShutDown, askShutDown, skipRunningDontTryToClose, typeOfAppToShutdown, pluginFullPath, pluginName)
+                        success = rule_CloseThisApp(autoShutDown, askShutDown, skipRunningDontTryToClose, typeOfAppToShutdown, pluginFullPath, pluginName) And success
                     End If
                 End If
             End If
@@ -100,6 +100,8 @@ Module RulesBeforeCalcAndCleanup
             dialogBox.checkboxSelection = True
 
             Dim result As DialogResult = dialogBox.ShowDialog()
+            dialogBox.Dispose()
+            dialogBox.someImage.Dispose()
 
             ' Closing needs both OK and the checkbox still ticked; unticking it counts as
             ' declining.
@@ -186,6 +188,7 @@ Module RulesBeforeCalcAndCleanup
             Catch ex As Exception
                 moduleName = ""
             End Try
+            one.Dispose()
 
             If Len(moduleName) > 0 And moduleName = app Then
                 Return True

@@ -442,7 +442,7 @@ Partial Public Class Start
                 Dim installed_or_not = isSoftwareInstalled(singleSearchedResult)
                 ' A UID already recorded in the "|" list is skipped, so a second plugin file with
                 ' the same UID is not loaded twice.
-                If installed_or_not.Item1 = True And found_and_noted_system_UIDs_by_real_newest_UIDs_dictionary.IndexOf(staticUIDbyMakerOfApp & "|") = -1 Then
+                If installed_or_not.Item1 = True And ("|" & found_and_noted_system_UIDs_by_real_newest_UIDs_dictionary).IndexOf("|" & staticUIDbyMakerOfApp & "|") = -1 Then
                     Dim canItBeRun As Boolean = runRulesBeforeCalcAndCleanup_returnsMayItBeProcessed(singleSearchedResult, False, False, True, False)
                     If canItBeRun = False Then
                         ' Grows the array by one and appends to its new last slot.

@@ -182,13 +182,12 @@ Partial Public Class Start
 
     Private Sub settingsSave()
         Dim ListOfDetectedWhiteListedItems As String = ""
-        For Each itm As Object In detectedListBox.Items
-            If Not detectedListBox.CheckedItems.Contains(itm) Then
+        For j As Integer = 0 To detectedListBox.Items.Count - 1
+            If Not detectedListBox.GetItemChecked(j) Then
                 'The object i-th item is not selected
-                Dim search As String = itm.ToString
                 ' An unchecked title is mapped back to its UID by position in the helper list.
                 For i As Integer = 0 To detectedListBox.Items.Count - 1
-                    If detectedListBox.Items(i).ToString = search Then
+                    If i = j Then
                         ' Match.
                         ListOfDetectedWhiteListedItems = ListOfDetectedWhiteListedItems & "-" & detectedListBoxHELPER.Items(i).ToString & "-"
                     End If

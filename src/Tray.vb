@@ -272,6 +272,7 @@ Public Class Tray
             Catch ex As Exception
 
             End Try
+            theProcess.Dispose()
         Next
 
         For i = 0 To monitoredEXES.Length - 1
@@ -285,7 +286,7 @@ Public Class Tray
                 ' NAME is seen running.
                 Dim onlineAppstring As String = ""
                 For Each o As String In onlineApps
-                    If InStr(o, app2monitor) > 0 Then onlineAppstring = o
+                    If InStr(o, app2monitor & ",") = 1 Then onlineAppstring = o
                 Next
                 If processFound = True Then
                     If Len(onlineAppstring) = 0 Then
@@ -297,7 +298,7 @@ Public Class Tray
                         For n = 0 To onlineApps.Length - 1
                             ' Overwriting the entry with "-," stops it from matching this name.
                             ' The next time the process is seen running, a fresh entry is added.
-                            If InStr(onlineApps(n), app2monitor) > 0 Then onlineApps(n) = "-," & getUnixTime(Date.UtcNow).ToString
+                            If InStr(onlineApps(n), app2monitor & ",") = 1 Then onlineApps(n) = "-," & getUnixTime(Date.UtcNow).ToString
                         Next
 
                         Dim puid As String = monitoredEXESuids(i)
@@ -476,7 +477,7 @@ Public Class Tray
         Dim totalCleanup, pluginasdas As Long
         For Each plugin In supportedPlugins
             pluginasdas = run_plugin(False, plugin, Nothing)
-            totalCleanup = totalCleanup + pluginasdas
+            If pluginasdas > -1 Then totalCleanup = totalCleanup + pluginasdas
         Next
         NotifyIcon1.BalloonTipTitle = giveNiceNumber(totalCleanup) & " " & getTranslation("189")
         NotifyIcon1.BalloonTipText = getTranslation("199")
@@ -488,7 +489,7 @@ Public Class Tray
         Dim totalCleanup, pluginasdas As Long
         For Each plugin In supportedPlugins
             pluginasdas = run_plugin(True, plugin, Nothing)
-            totalCleanup = totalCleanup + pluginasdas
+            If pluginasdas > -1 Then totalCleanup = totalCleanup + pluginasdas
         Next
         NotifyIcon1.BalloonTipTitle = getTranslation("203") & " " & giveNiceNumber(totalCleanup) & " " & getTranslation("189")
         NotifyIcon1.BalloonTipText = getTranslation("202")
@@ -500,7 +501,7 @@ Public Class Tray
         Dim totalCleanup, pluginasdas As Long
         For Each plugin In supportedPlugins
             pluginasdas = run_plugin(True, plugin, Nothing)
-            totalCleanup = totalCleanup + pluginasdas
+            If pluginasdas > -1 Then totalCleanup = totalCleanup + pluginasdas
         Next
         NotifyIcon1.BalloonTipTitle = getTranslation("203") & " " & giveNiceNumber(totalCleanup) & " " & getTranslation("189")
         NotifyIcon1.BalloonTipText = getTranslation("205")

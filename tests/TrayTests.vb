@@ -105,6 +105,18 @@ Public Class TrayTests
             ClickPluginItem(t, "Test App", "ACT2")
             Assert.Equal("1 000 bytes | of traces found in Test App.", Balloon(t))
             Assert.True(IO.File.Exists(place.Root & "/data/a.log"))
+            ' A running program named by an earlier rule forbids it, whatever a later rule finds.
+            Dim plugin As String = Detection.pluginsFolder & "/app.ini"
+            sysCore.writeINI("CLOSE-BEFORE-CLEANUP", "RULE-1", "UNAVAILABLE IFEXE cstest.exe", plugin)
+            sysCore.writeINI("CLOSE-BEFORE-CLEANUP", "RULE-2", "UNAVAILABLE IFEXE absent.exe", plugin)
+            IO.File.Copy("/bin/sleep", place.Root & "/cstest.exe")
+            Using p As Process = Process.Start(New ProcessStartInfo(place.Root & "/cstest.exe", "60") With {.UseShellExecute = False})
+                Threading.Thread.Sleep(300)
+                t.NotifyIcon1.BalloonTipText = ""
+                ClickPluginItem(t, "Test App", "ACT2")
+                Assert.Equal("Test App | " & sysCore.getTranslation("192"), Balloon(t))
+                p.Kill()
+            End Using
         End Using
     End Sub
 
