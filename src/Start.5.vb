@@ -186,12 +186,7 @@ Partial Public Class Start
             If Not detectedListBox.GetItemChecked(j) Then
                 'The object i-th item is not selected
                 ' An unchecked title is mapped back to its UID by position in the helper list.
-                For i As Integer = 0 To detectedListBox.Items.Count - 1
-                    If i = j Then
-                        ' Match.
-                        ListOfDetectedWhiteListedItems = ListOfDetectedWhiteListedItems & "-" & detectedListBoxHELPER.Items(i).ToString & "-"
-                    End If
-                Next
+                ListOfDetectedWhiteListedItems = ListOfDetectedWhiteListedItems & "-" & detectedListBoxHELPER.Items(j).ToString & "-"
             End If
         Next
         ' Builds the same "-uid-" string that settingsLoad searches. An empty string means every
