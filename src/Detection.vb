@@ -295,7 +295,7 @@ Module Detection
     End Sub
 
     ''' <summary>
-    ''' Passes of each overwrite method in the settings' list (Start.2.vb).
+    ''' Passes of each overwrite method in the settings' list (Start.Load.vb).
     ''' </summary>
     Private Function algorithmPasses(ByVal algorithm As String) As Integer
         Select Case algorithm

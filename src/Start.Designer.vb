@@ -59,6 +59,7 @@ Partial Class Start
     Friend WithEvents milerex As System.Windows.Forms.Panel
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents wurmurder As System.Windows.Forms.Panel
+    Friend WithEvents braledex As System.Windows.Forms.Panel
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
     Friend WithEvents cleanedProgram As System.Windows.Forms.Label

@@ -14,7 +14,7 @@ Partial Public Class Start
 
     ''' <summary>
     ''' Builds one plugin's panel in milerex and its icon in wurmurder. The control names carry
-    ''' the uid, group code and plugin file name, because START.3.vb and Start.4.vb find the
+    ''' the uid, group code and plugin file name, because Start.Calculation.vb and Start.Cleanup.vb find the
     ''' controls and the plugin again by splitting these names on "_".
     ''' </summary>
     Private Sub load_CS_interface_plugin(ByVal path2plugin As String, ByVal installPath As String, ByVal version As String)
