@@ -498,7 +498,7 @@ Module Detection
     ''' <summary>
     ''' The plugin's icon (its .png) at the given size, greyed when the plugin has nothing to clean.
     ''' </summary>
-    Public Function loadAPPicon4wurmurder(ByVal path2plugin As String, ByVal size As Integer, ByVal active As Boolean) As Image
+    Public Function loadAPPicon(ByVal path2plugin As String, ByVal size As Integer, ByVal active As Boolean) As Image
         Dim icon As New Bitmap(size, size)
         Try
             Using original As Image = Image.FromFile(path2plugin.Replace(".ini", ".png").Replace("\", "/"))

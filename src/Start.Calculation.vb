@@ -57,13 +57,13 @@ Partial Public Class Start
 		Dim cb As CheckBox = DirectCast(sender, CheckBox)
 		Dim checkBoxName As String = cb.Name
 
-		Dim Groups As System.Windows.Forms.Label
+		Dim groupCounter As System.Windows.Forms.Label
 		Dim currentSelectedCode As String
 		Dim myArray() As String
 		Dim groupCode As String
 		Dim uid As String
 		Dim PluginsFile As String
-		Dim ListViewX As Panel
+		Dim pluginPanel As Panel
 		Dim problems As String
 		Dim mayPassCheck As System.Boolean
 
@@ -76,8 +76,8 @@ Partial Public Class Start
 		groupCode = myArray(2)
 		currentSelectedCode = myArray(3)
 		PluginsFile = pluginsFolder & "\" & currentSelectedCode
-		ListViewX = milerex.Controls.Item(uid & "_panel")
-		Groups = ListViewX.Controls.Item(uid & "_counterLabel_" & groupCode & "_" & currentSelectedCode & "_N")
+		pluginPanel = pluginPanels.Controls.Item(uid & "_panel")
+		groupCounter = pluginPanel.Controls.Item(uid & "_counterLabel_" & groupCode & "_" & currentSelectedCode & "_N")
 
 		problems = isAny_PROBLEMS_ForProcessingOfThisGroup(groupCode, PluginsFile)
 		' A PRO-ONLY group checked without activation starts a second instance with "protocol8",
@@ -102,20 +102,20 @@ Partial Public Class Start
 					' The checkbox is disabled while the group is counted, because DoEvents lets
 					' further clicks in during that work.
 					cb.Enabled = False
-					Groups.Text = getTranslation("132")
+					groupCounter.Text = getTranslation("132")
 					Application.DoEvents()
-					refreshGIFprocessing(True, uid, PluginsFile, ListViewX, groupCode)
+					refreshGIFprocessing(True, uid, PluginsFile, pluginPanel, groupCode)
 					' Passes False where preCalculationHelper passes deleteOn, and shows Item3 as
 					' the group's count.
-					passCheck = processingONDELETEgroupX(False, Nothing, Groups, PluginsFile, groupCode)
-					refreshGIFprocessing(False, uid, PluginsFile, ListViewX, groupCode)
-					Groups.Text = giveNiceNumber(passCheck.Item3)
+					passCheck = processingONDELETEgroupX(False, Nothing, groupCounter, PluginsFile, groupCode)
+					refreshGIFprocessing(False, uid, PluginsFile, pluginPanel, groupCode)
+					groupCounter.Text = giveNiceNumber(passCheck.Item3)
 					cb.Enabled = True
 
 				Else
 					' - nemoze prejst ..
 
-					Groups.Text = "*****"
+					groupCounter.Text = "*****"
 
 				End If
 
@@ -125,7 +125,7 @@ Partial Public Class Start
 				cb.Checked = False
 
 				If Len(problems) > 0 Then
-					Groups.Text = "*****"
+					groupCounter.Text = "*****"
 				End If
 
 			End If
@@ -134,9 +134,9 @@ Partial Public Class Start
 			sSave(uid & "_" & groupCode, "UnSelected", "Checkboxes")
 
 			If Len(problems) = 0 Then
-				Groups.Text = "-"
+				groupCounter.Text = "-"
 			Else
-				Groups.Text = "*****"
+				groupCounter.Text = "*****"
 			End If
 
 		End If
@@ -258,23 +258,23 @@ Partial Public Class Start
 		' While this is True, the delete and recalc links refuse to run.
 		preCalculationInProgress = True
 
-		Dim WM_pic As System.Windows.Forms.PictureBox
+		Dim pluginIcon As System.Windows.Forms.PictureBox
 
 		For Each item As String In supportedPlugins
 
-			Dim UID_Wurmurder As String
+			Dim pluginUID As String
 
-			UID_Wurmurder = readINI("GENERAL", "UID", item, "000")
+			pluginUID = readINI("GENERAL", "UID", item, "000")
 
-			WM_pic = wurmurder.Controls.Item("img" & UID_Wurmurder)
-			WM_pic.Image = System.Drawing.Image.FromFile((imagesFolder & "\" & "processingPluginWM.gif").Replace("\", "/"))
+			pluginIcon = pluginIcons.Controls.Item("img" & pluginUID)
+			pluginIcon.Image = System.Drawing.Image.FromFile((imagesFolder & "\" & "processingPluginWM.gif").Replace("\", "/"))
 			' Stops giveTotals4tab from replacing the processing icon of the plugin that is being
 			' counted. It is cleared before the final giveTotals4tab so the icon gets updated.
-			dontUpdateThisWurmurderIconUID = UID_Wurmurder
+			dontUpdateThisPluginIconUID = pluginUID
 
 			preCalculationHelper(item, False) ' re-Calc for all...
-			dontUpdateThisWurmurderIconUID = ""
-			giveTotals4tab(item, UID_Wurmurder)
+			dontUpdateThisPluginIconUID = ""
+			giveTotals4tab(item, pluginUID)
 
 			' A stop request returns here and skips the grand totals and the report.
 			If globalProcessingInterruptionFlag_STOP_NOW = True Then
@@ -338,10 +338,10 @@ Partial Public Class Start
 		' Groups are numbered from 1 to GROUPS-COUNT. CInt throws if that value is not numeric.
 		AllTotal = CInt(readINI("GENERAL", "GROUPS-COUNT", path2plugin, "0"))
 
-		Dim ListViewX As Panel
-		ListViewX = milerex.Controls.Item(uid & "_panel")
+		Dim pluginPanel As Panel
+		pluginPanel = pluginPanels.Controls.Item(uid & "_panel")
 
-		Dim Groups As System.Windows.Forms.Label
+		Dim groupCounter As System.Windows.Forms.Label
 		Dim DeleteNOW As String
 
 		DeleteNOW = getTranslation("132") ' wait
@@ -352,7 +352,7 @@ Partial Public Class Start
 
 		' The first loop only sets every label ("wait"/"Delete", "-", "*****") before the slow
 		' work starts, so every group shows its state straight away.
-		If ListViewX IsNot Nothing And AllTotal > 0 Then
+		If pluginPanel IsNot Nothing And AllTotal > 0 Then
 
 			' recalculate all the groups to see which is GREEN or YELLOW
 
@@ -369,22 +369,22 @@ Partial Public Class Start
 					writeINI("GROUP-STATS", "group-" & uid & "-" & groupCode, "0", sysCore.getProgramSettingsDirectoryIn_AppDataRoaming() & "\report.txt")
 				End If
 
-				Groups = ListViewX.Controls.Item(uid & "_counterLabel_" & groupCode & "_" & justPluginName & "_N")
+				groupCounter = pluginPanel.Controls.Item(uid & "_counterLabel_" & groupCode & "_" & justPluginName & "_N")
 
 				If Len(isAny_PROBLEMS_ForProcessingOfThisGroup(groupCode, path2plugin)) = 0 Then
 
 					' speciálne pre jeden plugin....
 					If isCheckBoxSelected(uid, groupCode, path2plugin) = True Then
-						Groups.Text = DeleteNOW
+						groupCounter.Text = DeleteNOW
 					Else
-						Groups.Text = "-"
+						groupCounter.Text = "-"
 						' nemá zmysel..., ked triedu priecinkov by sme nemali odstranit... preto.... nemozes to nezapnut ... a zaroven processovat ako ne-erasing
 					End If
 
 				Else
 
 					' - nemoze prejst ..
-					Groups.Text = "*****"
+					groupCounter.Text = "*****"
 
 				End If
 
@@ -406,17 +406,17 @@ Partial Public Class Start
 					Exit For
 				End If
 
-				Groups = ListViewX.Controls.Item(uid & "_counterLabel_" & groupCode & "_" & justPluginName & "_N")
+				groupCounter = pluginPanel.Controls.Item(uid & "_counterLabel_" & groupCode & "_" & justPluginName & "_N")
 
 				If Len(isAny_PROBLEMS_ForProcessingOfThisGroup(groupCode, path2plugin)) = 0 Then
 					If isCheckBoxSelected(uid, groupCode, path2plugin) = True Then
 
-						refreshGIFprocessing(True, uid, path2plugin, ListViewX, groupCode)
+						refreshGIFprocessing(True, uid, path2plugin, pluginPanel, groupCode)
 						Dim passCheck As System.Tuple(Of String, String, Long, Long, Long)
-						passCheck = processingONDELETEgroupX(deleteOn, Nothing, Groups, path2plugin, groupCode)
-						refreshGIFprocessing(False, uid, path2plugin, ListViewX, groupCode)
+						passCheck = processingONDELETEgroupX(deleteOn, Nothing, groupCounter, path2plugin, groupCode)
+						refreshGIFprocessing(False, uid, path2plugin, pluginPanel, groupCode)
 
-						Groups.Text = giveNiceNumber(passCheck.Item3)
+						groupCounter.Text = giveNiceNumber(passCheck.Item3)
 
 
 						If IsNumeric(passCheck.Item3) Then
@@ -440,7 +440,7 @@ Partial Public Class Start
 				Else
 
 					' - nemoze prejst ..
-					Groups.Text = "*****"
+					groupCounter.Text = "*****"
 
 				End If
 
@@ -459,11 +459,11 @@ Partial Public Class Start
 		Try
 			Dim pluginNameTotal As System.Windows.Forms.Label
 			Dim justPluginName As String
-			Dim ListViewX As Panel
+			Dim pluginPanel As Panel
 			Dim totalListedGroups As Int64
 			Dim totalGroup As Integer
 			justPluginName = System.IO.Path.GetFileName(path2plugin)
-			ListViewX = milerex.Controls.Item(uid & "_panel")
+			pluginPanel = pluginPanels.Controls.Item(uid & "_panel")
 			totalListedGroups = 0
 			Dim Label4GroupCounter As System.Windows.Forms.Label
 
@@ -477,7 +477,7 @@ Partial Public Class Start
 
 				For totalGroup = 1 To totalGroups
 
-					Label4GroupCounter = ListViewX.Controls.Item(uid & "_counterLabel_" & totalGroup & "_" & justPluginName & "_N")
+					Label4GroupCounter = pluginPanel.Controls.Item(uid & "_counterLabel_" & totalGroup & "_" & justPluginName & "_N")
 
 					Dim calculateThis As String
 					' Only the digits are kept, so "1 234" counts as 1234. Labels with no digit,
@@ -492,17 +492,17 @@ Partial Public Class Start
 
 			End If
 
-			pluginNameTotal = DirectCast(ListViewX.Controls.Item(uid & "_counterTotalLabel"), System.Windows.Forms.Label)
+			pluginNameTotal = DirectCast(pluginPanel.Controls.Item(uid & "_counterTotalLabel"), System.Windows.Forms.Label)
 			pluginNameTotal.Text = giveNiceNumber(totalListedGroups)
  
-			If dontUpdateThisWurmurderIconUID <> uid Then
-				Dim wm_pic As System.Windows.Forms.PictureBox
-				wm_pic = wurmurder.Controls.Item("img" & uid)
+			If dontUpdateThisPluginIconUID <> uid Then
+				Dim pluginIcon As System.Windows.Forms.PictureBox
+				pluginIcon = pluginIcons.Controls.Item("img" & uid)
 
 				If totalListedGroups > 0 Then
-					wm_pic.Image = loadAPPicon4wurmurder(path2plugin, imgSizeInWM, True)
+					pluginIcon.Image = loadAPPicon(path2plugin, pluginIconSize, True)
 				Else
-					wm_pic.Image = loadAPPicon4wurmurder(path2plugin, imgSizeInWM, False)
+					pluginIcon.Image = loadAPPicon(path2plugin, pluginIconSize, False)
 				End If
 
 				Application.DoEvents()

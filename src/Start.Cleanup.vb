@@ -106,7 +106,7 @@ Partial Public Class Start
             If globalProcessingInterruptionFlag_STOP_NOW = False Then isProcessingCanBeProgressed = runRulesBeforeCalcAndCleanup_returnsMayItBeProcessed(fileNAME, True, False, True, False)
 
             If isProcessingCanBeProgressed = True And howManyGroupsTOTAL > 0 And globalProcessingInterruptionFlag_STOP_NOW = False Then
-                Dim targetCONTROL_A As System.Windows.Forms.Panel = milerex.Controls(pluginUID & "_panel")
+                Dim pluginPanel As System.Windows.Forms.Panel = pluginPanels.Controls(pluginUID & "_panel")
                 For grNUM As Integer = 1 To howManyGroupsTOTAL
                     'read condition
                     If isCheckBoxSelected(pluginUID, grNUM, fileNAME) = True And Len(isAny_PROBLEMS_ForProcessingOfThisGroup(grNUM, fileNAME)) = 0 And globalProcessingInterruptionFlag_STOP_NOW = False Then
@@ -115,17 +115,17 @@ Partial Public Class Start
                         Application.DoEvents()
                         Threading.Thread.Sleep(50)
                         'take last IF
-                        Dim tupLASTIF As Tuple(Of String, String, Long, Long, Long)
+                        Dim groupResult As Tuple(Of String, String, Long, Long, Long)
                         ' The first call, with True and the status labels, does the deletion.
                         ' Item2 is appended error text, Item4 is bytes freed, and Item5 feeds
                         ' FileNumber, which only decides whether the errors box is shown.
-                        tupLASTIF = processingONDELETEgroupX(True, Label20, progressDataHIDDEN, fileNAME, grNUM)
-                        oneMOREerror = oneMOREerror & tupLASTIF.Item2
-                        totalSizeBytesOfDeletedFiles = totalSizeBytesOfDeletedFiles + tupLASTIF.Item4
-                        FileNumber = FileNumber + tupLASTIF.Item5
+                        groupResult = processingONDELETEgroupX(True, Label20, progressDataHIDDEN, fileNAME, grNUM)
+                        oneMOREerror = oneMOREerror & groupResult.Item2
+                        totalSizeBytesOfDeletedFiles = totalSizeBytesOfDeletedFiles + groupResult.Item4
+                        FileNumber = FileNumber + groupResult.Item5
 
                         'speed recalculation
-                        totalDeletedBytes4refresher = totalDeletedBytes4refresher + tupLASTIF.Item4
+                        totalDeletedBytes4refresher = totalDeletedBytes4refresher + groupResult.Item4
 
                         'clear estimation label
                         deletedBytesCounter.Text = giveNiceNumber(totalSizeBytesOfDeletedFiles)
@@ -133,7 +133,7 @@ Partial Public Class Start
                         Application.DoEvents()
 
                         'update counter labels after file move
-                        Dim stickerFromNamePanel As System.Windows.Forms.Label = targetCONTROL_A.Controls(pluginUID & "_counterLabel_" & grNUM & "_" & titleOfPlugin & "_N")
+                        Dim stickerFromNamePanel As System.Windows.Forms.Label = pluginPanel.Controls(pluginUID & "_counterLabel_" & grNUM & "_" & titleOfPlugin & "_N")
                         Dim aTUPLE As Tuple(Of String, String, Long, Long, Long)
                         ' Called again with False and no labels. Its Item3 becomes the group's
                         ' counter text after the deletion.
@@ -186,10 +186,10 @@ Partial Public Class Start
             Try
                 ' PCID and version lines are appended to the log itself before upload, so each
                 ' sent file ends with them.
-                Dim qSS = New StreamWriter(getProgramSettingsDirectoryIn_AppDataRoaming() & "\errors.txt", True)
-                qSS.WriteLine("PCID=" & PCID())
-                qSS.WriteLine("CSVER=" & getApplicationVersion(True))
-                qSS.Close()
+                Dim errorsWriter = New StreamWriter(getProgramSettingsDirectoryIn_AppDataRoaming() & "\errors.txt", True)
+                errorsWriter.WriteLine("PCID=" & PCID())
+                errorsWriter.WriteLine("CSVER=" & getApplicationVersion(True))
+                errorsWriter.Close()
 
                 Dim cInf = My.Computer.FileSystem.GetFileInfo(getProgramSettingsDirectoryIn_AppDataRoaming() & "\errors.txt")
                 ' Only files under 63000 bytes are uploaded. Larger ones are kept but not sent.
@@ -264,10 +264,10 @@ Partial Public Class Start
 
             ' This continues the levels every 5 GB, starting at 10 GB. For example, 23400000 KB
             ' passes 10, 15 and 20, giving key "20GB" and title giveNiceNumber(23) & " Gb".
-            For precompX As ULong = 10 To 100000 Step 5 'how much we should support levels?
-                If levelSetStats > Int((precompX * 1000000)) Then
+            For levelGB As ULong = 10 To 100000 Step 5 'how much we should support levels?
+                If levelSetStats > Int((levelGB * 1000000)) Then
                     achiveTitle = giveNiceNumber(Int(levelSetStats / 1000000)) & " Gb"
-                    achivementPrecomputedKEY = precompX & "GB"
+                    achivementPrecomputedKEY = levelGB & "GB"
                 End If
             Next
 
@@ -430,16 +430,16 @@ Partial Public Class Start
     Private Sub programTabBoxLeftClicked(sender As System.Object, e As System.EventArgs)
         ' A sender that is not a LinkLabel, or a name without "_", throws here and is ignored.
         Try
-            Dim getData As Windows.Forms.LinkLabel = sender
-            Dim arrrData() As String
-            arrrData = getData.Name.Split("_")
+            Dim clickedLink As Windows.Forms.LinkLabel = sender
+            Dim nameParts() As String
+            nameParts = clickedLink.Name.Split("_")
 
-            If arrrData(1) = "1" Then showTABtab(1)
-            If arrrData(1) = "2" Then showTABtab(2)
-            If arrrData(1) = "3" Then showTABtab(3)
-            If arrrData(1) = "4" Then showTABtab(4)
-            If arrrData(1) = "5" Then showTABtab(5) 'performance-tab
-            If arrrData(1) = "6" Then showTABtab(6)
+            If nameParts(1) = "1" Then showTABtab(1)
+            If nameParts(1) = "2" Then showTABtab(2)
+            If nameParts(1) = "3" Then showTABtab(3)
+            If nameParts(1) = "4" Then showTABtab(4)
+            If nameParts(1) = "5" Then showTABtab(5) 'performance-tab
+            If nameParts(1) = "6" Then showTABtab(6)
         Catch ex As Exception
             'error take from LINK-CONTROL
         End Try

@@ -18,8 +18,8 @@ Partial Class Start
         Me.appStart = New System.Windows.Forms.Timer(Me.components)
         Me.panelLIST = New System.Windows.Forms.Panel()
         Me.Panel1 = New System.Windows.Forms.Panel()
-        Me.wurmurder = New System.Windows.Forms.Panel()
-        Me.milerex = New System.Windows.Forms.Panel()
+        Me.pluginIcons = New System.Windows.Forms.Panel()
+        Me.pluginPanels = New System.Windows.Forms.Panel()
         Me.panelTRACKS_VIEWER = New System.Windows.Forms.Panel()
         Me.tracksCalcWait = New System.Windows.Forms.PictureBox()
         Me.Label3 = New System.Windows.Forms.Label()
@@ -146,7 +146,7 @@ Partial Class Start
         CType(Me.brandImage, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.panelLIST.SuspendLayout()
         Me.Panel1.SuspendLayout()
-        Me.wurmurder.SuspendLayout()
+        Me.pluginIcons.SuspendLayout()
         Me.panelTRACKS_VIEWER.SuspendLayout()
         CType(Me.tracksCalcWait, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.panelDASHBOARD.SuspendLayout()
@@ -266,7 +266,7 @@ Partial Class Start
         '
         Me.panelLIST.BackColor = System.Drawing.SystemColors.Control
         Me.panelLIST.Controls.Add(Me.Panel1)
-        Me.panelLIST.Controls.Add(Me.milerex)
+        Me.panelLIST.Controls.Add(Me.pluginPanels)
         Me.panelLIST.Location = New System.Drawing.Point(1052, 684)
         Me.panelLIST.Name = "panelLIST"
         Me.panelLIST.Size = New System.Drawing.Size(700, 550)
@@ -276,28 +276,28 @@ Partial Class Start
         '
         Me.Panel1.AutoScroll = True
         Me.Panel1.BackColor = System.Drawing.Color.White
-        Me.Panel1.Controls.Add(Me.wurmurder)
+        Me.Panel1.Controls.Add(Me.pluginIcons)
         Me.Panel1.Location = New System.Drawing.Point(0, 0)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.Size = New System.Drawing.Size(179, 550)
         Me.Panel1.TabIndex = 6
         '
-        'wurmurder
+        'pluginIcons
         '
-        Me.wurmurder.Controls.Add(Me.Button3)
-        Me.wurmurder.Location = New System.Drawing.Point(0, 0)
-        Me.wurmurder.Name = "wurmurder"
-        Me.wurmurder.Size = New System.Drawing.Size(151, 158)
-        Me.wurmurder.TabIndex = 0
+        Me.pluginIcons.Controls.Add(Me.Button3)
+        Me.pluginIcons.Location = New System.Drawing.Point(0, 0)
+        Me.pluginIcons.Name = "pluginIcons"
+        Me.pluginIcons.Size = New System.Drawing.Size(151, 158)
+        Me.pluginIcons.TabIndex = 0
         '
-        'milerex
+        'pluginPanels
         '
-        Me.milerex.AutoScroll = True
-        Me.milerex.BackColor = System.Drawing.Color.White
-        Me.milerex.Location = New System.Drawing.Point(185, 0)
-        Me.milerex.Name = "milerex"
-        Me.milerex.Size = New System.Drawing.Size(515, 550)
-        Me.milerex.TabIndex = 5
+        Me.pluginPanels.AutoScroll = True
+        Me.pluginPanels.BackColor = System.Drawing.Color.White
+        Me.pluginPanels.Location = New System.Drawing.Point(185, 0)
+        Me.pluginPanels.Name = "pluginPanels"
+        Me.pluginPanels.Size = New System.Drawing.Size(515, 550)
+        Me.pluginPanels.TabIndex = 5
         '
         'panelTRACKS_VIEWER
         '
@@ -1589,7 +1589,7 @@ Partial Class Start
         CType(Me.brandImage, System.ComponentModel.ISupportInitialize).EndInit()
         Me.panelLIST.ResumeLayout(False)
         Me.Panel1.ResumeLayout(False)
-        Me.wurmurder.ResumeLayout(False)
+        Me.pluginIcons.ResumeLayout(False)
         Me.panelTRACKS_VIEWER.ResumeLayout(False)
         Me.panelTRACKS_VIEWER.PerformLayout()
         CType(Me.tracksCalcWait, System.ComponentModel.ISupportInitialize).EndInit()

@@ -56,9 +56,9 @@ Partial Class Start
     Friend WithEvents brandingImage As System.Windows.Forms.PictureBox
     Friend WithEvents updateAvailableLabel As System.Windows.Forms.LinkLabel
     Friend WithEvents brandImage As System.Windows.Forms.PictureBox
-    Friend WithEvents milerex As System.Windows.Forms.Panel
+    Friend WithEvents pluginPanels As System.Windows.Forms.Panel
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
-    Friend WithEvents wurmurder As System.Windows.Forms.Panel
+    Friend WithEvents pluginIcons As System.Windows.Forms.Panel
     Friend WithEvents braledex As System.Windows.Forms.Panel
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
@@ -160,16 +160,16 @@ Partial Class Start
     Private colorizatorButtonBackColor As Color = ColorTranslator.FromOle(RGB(0, 131, 183))
     Private colorizatorButtonForeColor As Color = Color.White
     Private colorizatorLinkColor As Color = ColorTranslator.FromOle(RGB(0, 131, 183))
-    Private tadashechka As Integer = 0
-    Private wurmurderOtstup As Integer = 40
+    Private pluginIconsPlaced As Integer = 0
+    Private pluginIconsTop As Integer = 40
     Private formLoaded As Boolean = False
     Private ignoredCheckChanges As Boolean = False
     Private defaultCookies As String = ".google.com" & vbCrLf & ".facebook.com" & vbCrLf & ".twitter.com" & vbCrLf & ".youtube.com" & vbCrLf & ".galretor.com"
     Private preCalculationInProgress As Boolean = False
     Private totalDeletedBytes4refresher As Long = 0L
     Private tempGIFimage As PictureBox
-    Private imgSizeInWM As Integer = 24
-    Private dontUpdateThisWurmurderIconUID As String
+    Private pluginIconSize As Integer = 24
+    Private dontUpdateThisPluginIconUID As String
 
     Public Sub New()
         InitializeComponent()

@@ -376,22 +376,22 @@ Partial Public Class Start
             ' gives 2 days.
             Dim days As ULong = Int((getUnixTime(System.DateTime.UtcNow) - CDbl(DayFirstRunUnix)) / 86400)
             addendum = "(" & days & " " & getTranslation("157") & ") "
-            Dim SuperMeans As ULong = getStatsULong_InKiloBytes()
-            Dim SuperMeansString As String = ""
+            Dim cleanedKiloBytes As ULong = getStatsULong_InKiloBytes()
+            Dim cleanedKiloBytesText As String = ""
             Try
-                If SuperMeans < 1000 Then SuperMeansString = giveNiceNumber(SuperMeans) & " KiloBytes"
+                If cleanedKiloBytes < 1000 Then cleanedKiloBytesText = giveNiceNumber(cleanedKiloBytes) & " KiloBytes"
                 ' Units step by 1000 and Int truncates, e.g. 2,500,000 KB shows as "2
                 ' GigaByte(s)".
-                If SuperMeans >= 1000 And SuperMeans < 1000000 Then SuperMeansString = giveNiceNumber(Int(SuperMeans / 1000)) & " MegaByte(s)"
-                If SuperMeans >= 1000000 And SuperMeans < 1000000000 Then SuperMeansString = giveNiceNumber(Int(SuperMeans / (1000 * 1000))) & " GigaByte(s)"
-                If SuperMeans >= 1000000000 Then SuperMeansString = giveNiceNumber(Int(SuperMeans / (1000 * 1000 * 1000))) & " TeraByte(s)"
+                If cleanedKiloBytes >= 1000 And cleanedKiloBytes < 1000000 Then cleanedKiloBytesText = giveNiceNumber(Int(cleanedKiloBytes / 1000)) & " MegaByte(s)"
+                If cleanedKiloBytes >= 1000000 And cleanedKiloBytes < 1000000000 Then cleanedKiloBytesText = giveNiceNumber(Int(cleanedKiloBytes / (1000 * 1000))) & " GigaByte(s)"
+                If cleanedKiloBytes >= 1000000000 Then cleanedKiloBytesText = giveNiceNumber(Int(cleanedKiloBytes / (1000 * 1000 * 1000))) & " TeraByte(s)"
             Catch ex As Exception
 
             End Try
-            Dim thirLablText As String = getTranslation("124") & " " & DayFirstRun & " " & addendum & vbCrLf & softwareTitle & " " & getTranslation("133") & " " & SuperMeansString
+            Dim thirLablText As String = getTranslation("124") & " " & DayFirstRun & " " & addendum & vbCrLf & softwareTitle & " " & getTranslation("133") & " " & cleanedKiloBytesText
             ' A non-empty ShowStats hides the dashboard line only. Label14 is always filled.
             If Len(sGet("ShowStats")) = 0 Then Label8.Text = thirLablText Else Label8.Text = ""
-            Label14.Text = getTranslation("124") & " " & DayFirstRun & " " & addendum & softwareTitle & " " & getTranslation("153") & " " & SuperMeansString & " " & getTranslation("154")
+            Label14.Text = getTranslation("124") & " " & DayFirstRun & " " & addendum & softwareTitle & " " & getTranslation("153") & " " & cleanedKiloBytesText & " " & getTranslation("154")
 
         Else
             Label8.Text = getTranslation("156")
@@ -427,9 +427,9 @@ Partial Public Class Start
         ' displaying  stuff
         Dim invitation As New LinkLabel With {.Name = "invitation", .AutoSize = True, .Location = New Point(10, 18), .Text = sysCore.getTranslation("220"), .Font = New Font("Tahoma", 10), .Visible = True, .LinkColor = colorizatorLinkColor, .BackColor = Color.Transparent, .TextAlign = ContentAlignment.TopLeft, .LinkBehavior = Windows.Forms.LinkBehavior.HoverUnderline}
         AddHandler invitation.Click, AddressOf seeAllSupportedAreasLink
-        milerex.Controls.Add(invitation)
+        pluginPanels.Controls.Add(invitation)
 
-        beltatec = 30
+        nextPluginPanelTop = 30
         scanTime = System.DateTime.Now
         For Each singleSearchedResult As String In arrayOfINIFiles
             If singleSearchedResult.EndsWith(".ini") Then

@@ -1,8 +1,8 @@
 Partial Public Class Start
     Inherits System.Windows.Forms.Form
 
-    ' Top of the next plugin panel in milerex.
-    Private beltatec As Integer = 0
+    ' Top of the next plugin panel in pluginPanels.
+    Private nextPluginPanelTop As Integer = 0
 
     Private Sub appStart_Tick(sender As Object, e As EventArgs) Handles appStart.Tick
         appStart.Enabled = False
@@ -13,7 +13,7 @@ Partial Public Class Start
     End Sub
 
     ''' <summary>
-    ''' Builds one plugin's panel in milerex and its icon in wurmurder. The control names carry
+    ''' Builds one plugin's panel in pluginPanels and its icon in pluginIcons. The control names carry
     ''' the uid, group code and plugin file name, because Start.Calculation.vb and Start.Cleanup.vb find the
     ''' controls and the plugin again by splitting these names on "_".
     ''' </summary>
@@ -22,33 +22,33 @@ Partial Public Class Start
         Dim title As String = readINI("GENERAL", "TITLE", path2plugin, "???")
         Dim justPluginName As String = System.IO.Path.GetFileName(path2plugin)
         Dim groupsCount As Integer = CInt(readINI("GENERAL", "GROUPS-COUNT", path2plugin, "0"))
-        Dim panelWidth As Integer = milerex.Width - 25
+        Dim panelWidth As Integer = pluginPanels.Width - 25
 
-        Dim ListViewX As New Panel With {.Name = uid & "_panel", .BackColor = Color.White, .Width = panelWidth}
-        ' AutoScrollPosition is added, so a panel lands right even when milerex is scrolled.
-        ListViewX.Location = New Point(0, beltatec + milerex.AutoScrollPosition.Y)
+        Dim pluginPanel As New Panel With {.Name = uid & "_panel", .BackColor = Color.White, .Width = panelWidth}
+        ' AutoScrollPosition is added, so a panel lands right even when pluginPanels is scrolled.
+        pluginPanel.Location = New Point(0, nextPluginPanelTop + pluginPanels.AutoScrollPosition.Y)
 
         Dim icon As New PictureBox With {.Location = New Point(10, 8), .Size = New Size(32, 32), .SizeMode = PictureBoxSizeMode.Zoom}
-        icon.Image = loadAPPicon4wurmurder(path2plugin, 32, True)
-        ListViewX.Controls.Add(icon)
+        icon.Image = loadAPPicon(path2plugin, 32, True)
+        pluginPanel.Controls.Add(icon)
 
         ' "0.0" is the version of a program whose version could not be read, so it is not shown.
         Dim titleText As String = title
         If version <> "0.0" Then titleText = title & " " & version
         Dim titleLabel As New Label With {.AutoSize = False, .Location = New Point(50, 8), .Size = New Size(panelWidth - 170, 22), .Font = New Font("Tahoma", 11, FontStyle.Bold), .Text = titleText}
         If Len(installPath) > 0 Then bindToolTip(titleLabel, title, installPath)
-        ListViewX.Controls.Add(titleLabel)
+        pluginPanel.Controls.Add(titleLabel)
 
         Dim totalLabel As New Label With {.Name = uid & "_counterTotalLabel", .AutoSize = False, .Location = New Point(panelWidth - 120, 8), .Size = New Size(110, 22), .TextAlign = ContentAlignment.TopRight, .Font = New Font("Tahoma", 11, FontStyle.Bold), .ForeColor = colorizatorLinkColor, .Text = getTranslation("128")}
-        ListViewX.Controls.Add(totalLabel)
+        pluginPanel.Controls.Add(totalLabel)
 
         ' Names split on "_" give the plugin file name at (2).
         Dim reCalcLink As New LinkLabel With {.Name = uid & "_reCalc_" & justPluginName, .AutoSize = True, .Location = New Point(50, 32), .Font = New Font("Tahoma", 8.25), .LinkColor = colorizatorLinkColor, .Text = getTranslation("116")}
         AddHandler reCalcLink.MouseClick, AddressOf reCalcAllPlugin
-        ListViewX.Controls.Add(reCalcLink)
+        pluginPanel.Controls.Add(reCalcLink)
         Dim deleteLink As New LinkLabel With {.Name = uid & "_deleteNow_" & justPluginName, .AutoSize = True, .Location = New Point(160, 32), .Font = New Font("Tahoma", 8.25), .LinkColor = colorizatorLinkColor, .Text = getTranslation("131")}
         AddHandler deleteLink.MouseClick, AddressOf deleteNowAllPlugin
-        ListViewX.Controls.Add(deleteLink)
+        pluginPanel.Controls.Add(deleteLink)
 
         Dim groupTop As Integer = 56
         For groupCode As Integer = 1 To groupsCount
@@ -56,36 +56,36 @@ Partial Public Class Start
             groupBox.Checked = isCheckBoxSelected(uid, groupCode, path2plugin)
             ' Joined only now, so setting the loaded state above runs no ONSELECT commands.
             AddHandler groupBox.CheckedChanged, AddressOf checkboxCheckedStatusChanged
-            ListViewX.Controls.Add(groupBox)
+            pluginPanel.Controls.Add(groupBox)
 
             Dim counterLabel As New Label With {.Name = uid & "_counterLabel_" & groupCode & "_" & justPluginName & "_N", .AutoSize = False, .Location = New Point(panelWidth - 120, groupTop + 2), .Size = New Size(110, 20), .TextAlign = ContentAlignment.TopRight, .Cursor = Cursors.Hand, .Text = "-"}
             Dim problems As String = isAny_PROBLEMS_ForProcessingOfThisGroup(groupCode, path2plugin)
             If Len(problems) > 0 Then counterLabel.Text = "*****" : bindToolTip(counterLabel, groupBox.Text, problems)
             AddHandler counterLabel.Click, AddressOf counterLabel_Click
-            ListViewX.Controls.Add(counterLabel)
+            pluginPanel.Controls.Add(counterLabel)
             groupTop = groupTop + 26
         Next
-        ListViewX.Height = groupTop + 8
-        milerex.Controls.Add(ListViewX)
-        beltatec = beltatec + ListViewX.Height + 10
+        pluginPanel.Height = groupTop + 8
+        pluginPanels.Controls.Add(pluginPanel)
+        nextPluginPanelTop = nextPluginPanelTop + pluginPanel.Height + 10
 
-        ' The icons stand in rows of four; tadashechka counts the icons placed so far.
-        Dim wmPic As New PictureBox With {.Name = "img" & uid, .Size = New Size(imgSizeInWM, imgSizeInWM), .SizeMode = PictureBoxSizeMode.Zoom, .Cursor = Cursors.Hand}
-        wmPic.Location = New Point(10 + (tadashechka Mod 4) * (imgSizeInWM + 12), wurmurderOtstup + (tadashechka \ 4) * (imgSizeInWM + 12))
-        wmPic.Image = loadAPPicon4wurmurder(path2plugin, imgSizeInWM, True)
-        bindToolTip(wmPic, "", title)
-        AddHandler wmPic.Click, AddressOf wurmurderIcon_Click
-        wurmurder.Controls.Add(wmPic)
-        tadashechka = tadashechka + 1
-        If wurmurder.Height < wmPic.Bottom + 10 Then wurmurder.Height = wmPic.Bottom + 10
+        ' The icons stand in rows of four; pluginIconsPlaced counts the icons placed so far.
+        Dim pluginIcon As New PictureBox With {.Name = "img" & uid, .Size = New Size(pluginIconSize, pluginIconSize), .SizeMode = PictureBoxSizeMode.Zoom, .Cursor = Cursors.Hand}
+        pluginIcon.Location = New Point(10 + (pluginIconsPlaced Mod 4) * (pluginIconSize + 12), pluginIconsTop + (pluginIconsPlaced \ 4) * (pluginIconSize + 12))
+        pluginIcon.Image = loadAPPicon(path2plugin, pluginIconSize, True)
+        bindToolTip(pluginIcon, "", title)
+        AddHandler pluginIcon.Click, AddressOf pluginIcon_Click
+        pluginIcons.Controls.Add(pluginIcon)
+        pluginIconsPlaced = pluginIconsPlaced + 1
+        If pluginIcons.Height < pluginIcon.Bottom + 10 Then pluginIcons.Height = pluginIcon.Bottom + 10
     End Sub
 
-    Private Sub wurmurderIcon_Click(sender As Object, e As EventArgs)
-        Dim wmPic As PictureBox = DirectCast(sender, PictureBox)
-        Dim ListViewX As Panel = milerex.Controls.Item(wmPic.Name.Substring(3) & "_panel")
-        If ListViewX Is Nothing Then Exit Sub
+    Private Sub pluginIcon_Click(sender As Object, e As EventArgs)
+        Dim pluginIcon As PictureBox = DirectCast(sender, PictureBox)
+        Dim pluginPanel As Panel = pluginPanels.Controls.Item(pluginIcon.Name.Substring(3) & "_panel")
+        If pluginPanel Is Nothing Then Exit Sub
         ' Top is shown minus the scroll offset; AutoScrollPosition takes the offset as positive.
-        milerex.AutoScrollPosition = New Point(0, ListViewX.Top - milerex.AutoScrollPosition.Y)
+        pluginPanels.AutoScrollPosition = New Point(0, pluginPanel.Top - pluginPanels.AutoScrollPosition.Y)
     End Sub
 
     ''' <summary>

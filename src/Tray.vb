@@ -24,13 +24,13 @@ Public Class Tray
     End Sub
 
     ''' <summary>
-    ''' Carries one job to bw_processOnAppClose: _a is the plugin path, _b is the minute count shown
-    ''' in the report text, and _c chooses cleaning (True) over measuring (False).
+    ''' Carries one job to bw_processOnAppClose: minutes is the minute count shown in the report
+    ''' text, and deleteNow chooses cleaning (True) over measuring (False).
     ''' </summary>
     Private Class ArgumentType
-        Public _a As String
-        Public _b As Integer
-        Public _c As Boolean
+        Public pluginPath As String
+        Public minutes As Integer
+        Public deleteNow As Boolean
     End Class
 
     Private Sub Tray_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
@@ -324,9 +324,9 @@ Public Class Tray
                                 AddHandler bw2.DoWork, AddressOf bw_processOnAppClose
 
                                 Dim args = New ArgumentType()
-                                args._a = monitoredEXESfileNames(i)
-                                args._b = mins2print
-                                args._c = False
+                                args.pluginPath = monitoredEXESfileNames(i)
+                                args.minutes = mins2print
+                                args.deleteNow = False
                                 bw2.RunWorkerAsync(args)
                             End If
                         End If
@@ -339,8 +339,8 @@ Public Class Tray
                             AddHandler bw2.DoWork, AddressOf bw_processOnAppClose
 
                             Dim args = New ArgumentType()
-                            args._a = monitoredEXESfileNames(i)
-                            args._c = True
+                            args.pluginPath = monitoredEXESfileNames(i)
+                            args.deleteNow = True
                             bw2.RunWorkerAsync(args)
                         End If
                     End If
@@ -397,8 +397,8 @@ Public Class Tray
 
     Private Sub bw_processOnAppClose(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
         Dim args = CType(e.Argument, ArgumentType)
-        Dim PathToPlugin As String = args._a
-        Dim deleteNow As Boolean = args._c
+        Dim PathToPlugin As String = args.pluginPath
+        Dim deleteNow As Boolean = args.deleteNow
         Dim totalcleanup As Long = run_plugin(deleteNow, PathToPlugin, Nothing)
         If totalcleanup > -1 Then
             NotifyIcon1.BalloonTipTitle = readINI("GENERAL", "TITLE", PathToPlugin, "") & " - " & giveNiceNumber(totalcleanup) & " " & getTranslation("189")
@@ -408,10 +408,10 @@ Public Class Tray
             NotifyIcon1.BalloonTipIcon = ToolTipIcon.Warning
         End If
 
-        ' The report text gets the configured minutes and args._b. The clean text needs neither
+        ' The report text gets the configured minutes and args.minutes. The clean text needs neither
         ' value.
         If deleteNow = False Then
-            NotifyIcon1.BalloonTipText = getTranslation("187").Replace("<ycms1>", sGet("Mins2pass-SinceClosedApp", "")).Replace("<ycms2>", CStr(args._b))
+            NotifyIcon1.BalloonTipText = getTranslation("187").Replace("<ycms1>", sGet("Mins2pass-SinceClosedApp", "")).Replace("<ycms2>", CStr(args.minutes))
         Else
             NotifyIcon1.BalloonTipText = getTranslation("194")
         End If
@@ -461,11 +461,11 @@ Public Class Tray
             bw.WorkerSupportsCancellation = True
             AddHandler bw.DoWork, AddressOf bw_processOnAppClose
 
-            ' Cleaning from the menu reuses the on-close worker with _c True. _b stays 0 because
+            ' Cleaning from the menu reuses the on-close worker with deleteNow True. minutes stays 0 because
             ' the clean text does not use it.
             Dim args = New ArgumentType()
-            args._a = plugin
-            args._c = True
+            args.pluginPath = plugin
+            args.deleteNow = True
             bw.RunWorkerAsync(args)
         End If
     End Sub
@@ -474,10 +474,10 @@ Public Class Tray
     ''' Runs each plugin in turn on the calling thread and adds up the results into one balloon.
     ''' </summary>
     Private Sub CalcAllPlugins()
-        Dim totalCleanup, pluginasdas As Long
+        Dim totalCleanup, pluginBytes As Long
         For Each plugin In supportedPlugins
-            pluginasdas = run_plugin(False, plugin, Nothing)
-            If pluginasdas > -1 Then totalCleanup = totalCleanup + pluginasdas
+            pluginBytes = run_plugin(False, plugin, Nothing)
+            If pluginBytes > -1 Then totalCleanup = totalCleanup + pluginBytes
         Next
         NotifyIcon1.BalloonTipTitle = giveNiceNumber(totalCleanup) & " " & getTranslation("189")
         NotifyIcon1.BalloonTipText = getTranslation("199")
@@ -486,10 +486,10 @@ Public Class Tray
     End Sub
 
     Private Sub DelAllPlugins()
-        Dim totalCleanup, pluginasdas As Long
+        Dim totalCleanup, pluginBytes As Long
         For Each plugin In supportedPlugins
-            pluginasdas = run_plugin(True, plugin, Nothing)
-            If pluginasdas > -1 Then totalCleanup = totalCleanup + pluginasdas
+            pluginBytes = run_plugin(True, plugin, Nothing)
+            If pluginBytes > -1 Then totalCleanup = totalCleanup + pluginBytes
         Next
         NotifyIcon1.BalloonTipTitle = getTranslation("203") & " " & giveNiceNumber(totalCleanup) & " " & getTranslation("189")
         NotifyIcon1.BalloonTipText = getTranslation("202")
@@ -498,10 +498,10 @@ Public Class Tray
     End Sub
 
     Private Sub DellAllPluginsAndOff()
-        Dim totalCleanup, pluginasdas As Long
+        Dim totalCleanup, pluginBytes As Long
         For Each plugin In supportedPlugins
-            pluginasdas = run_plugin(True, plugin, Nothing)
-            If pluginasdas > -1 Then totalCleanup = totalCleanup + pluginasdas
+            pluginBytes = run_plugin(True, plugin, Nothing)
+            If pluginBytes > -1 Then totalCleanup = totalCleanup + pluginBytes
         Next
         NotifyIcon1.BalloonTipTitle = getTranslation("203") & " " & giveNiceNumber(totalCleanup) & " " & getTranslation("189")
         NotifyIcon1.BalloonTipText = getTranslation("205")
