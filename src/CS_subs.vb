@@ -91,7 +91,6 @@ Module CS_subs
             cTT.IsBalloon = True
             cTT.SetToolTip(obj, text)
         Catch ex As Exception
-            Dim sx As Exception = ex
         End Try
     End Sub
 

@@ -133,13 +133,13 @@ Partial Public Class Start
                         Application.DoEvents()
 
                         'update counter labels after file move
-                        Dim stickerFromNamePanel As System.Windows.Forms.Label = pluginPanel.Controls(pluginUID & "_counterLabel_" & grNUM & "_" & titleOfPlugin & "_N")
-                        Dim aTUPLE As Tuple(Of String, String, Long, Long, Long)
+                        Dim groupCounter As System.Windows.Forms.Label = pluginPanel.Controls(pluginUID & "_counterLabel_" & grNUM & "_" & titleOfPlugin & "_N")
+                        Dim groupAfterCleanup As Tuple(Of String, String, Long, Long, Long)
                         ' Called again with False and no labels. Its Item3 becomes the group's
                         ' counter text after the deletion.
-                        aTUPLE = processingONDELETEgroupX(False, Nothing, Nothing, fileNAME, grNUM)
+                        groupAfterCleanup = processingONDELETEgroupX(False, Nothing, Nothing, fileNAME, grNUM)
 
-                        stickerFromNamePanel.Text = giveNiceNumber(aTUPLE.Item3)
+                        groupCounter.Text = giveNiceNumber(groupAfterCleanup.Item3)
                         giveTotals4tab(fileNAME, pluginUID)
                         Application.DoEvents()
                     End If

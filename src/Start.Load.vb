@@ -10,10 +10,10 @@ Partial Public Class Start
         If sysCore.checkFile(detection.imagesFolder & "\quotes-" & language & ".txt") = False Then language = "en"
         If sysCore.checkFile(detection.imagesFolder & "\quotes-" & language & ".txt") = False Then quoteOfTheDay.Text = "" : quoteOfTheDay2.Text = "" : Exit Sub
         Try
-            Dim arrSimbol() As String
-            arrSimbol = IO.File.ReadAllLines(detection.imagesFolder & "\quotes-" & language & ".txt")
+            Dim quoteLines() As String
+            quoteLines = IO.File.ReadAllLines(detection.imagesFolder & "\quotes-" & language & ".txt")
             ' The line index comes from the helper, with the line count as its argument.
-            Dim quoteString = arrSimbol(load_quote_of_the_day_helper(arrSimbol.Length))
+            Dim quoteString = quoteLines(load_quote_of_the_day_helper(quoteLines.Length))
             ' A non-empty QuoteOfTheDay setting turns the quote off.
             If Len(sysCore.sGet("QuoteOfTheDay")) = 0 Then
                 ' Clearing and repainting before the 100 ms pause shows a brief blank, so the new
@@ -335,7 +335,7 @@ Partial Public Class Start
         panelHide(panelSETTINGS, Me)
         ' Seeds Rnd from the timer so the roll differs between starts.
         Randomize()
-        Dim valueOfTheAdv As Boolean = False ' we should show an advertisement, if true - then nothing more should be loaded after 
+        Dim promoShown As Boolean = False ' we should show an advertisement, if true - then nothing more should be loaded after 
         ' Rnd() is in [0,1), so this gives 1 to 11. It is 5 when Rnd()*10 is in (3,4], about one
         ' start in ten.
         Dim rollTheDice As Integer = CInt(Math.Ceiling(Rnd() * 10)) + 1
@@ -344,14 +344,14 @@ Partial Public Class Start
             If Len(sGet("Promo15years")) = 0 Then
                 ' then show him an adv
                 sSave("Promo15years", getUnixTime(System.DateTime.UtcNow))
-                valueOfTheAdv = True
+                promoShown = True
                 Label4.Text = getTranslation("156")
                 promoImageBox.Image = Image.FromFile((detection.imagesFolder & "\promo360-15years.png").Replace("\", "/"))
                 panelShow(panelPromo, Me)
             End If
         End If
         ' When the promo is shown, appStart is left off until Button6 dismisses it.
-        If valueOfTheAdv = False Then
+        If promoShown = False Then
             appStart.Enabled = True
             panelShow(panelSTARTING, Me)
         End If
