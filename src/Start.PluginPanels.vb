@@ -13,9 +13,9 @@ Partial Public Class Start
     End Sub
 
     ''' <summary>
-    ''' Builds one plugin's panel in pluginPanels and its icon in pluginIcons. The control names carry
-    ''' the uid, group code and plugin file name, because Start.Calculation.vb and Start.Cleanup.vb find the
-    ''' controls and the plugin again by splitting these names on "_".
+    ''' Builds one plugin's panel in pluginPanels and its icon in pluginIcons. The control names
+    ''' carry the uid, group code and plugin file name, because Start.Calculation.vb and
+    ''' Start.Cleanup.vb find the controls and the plugin again by splitting these names on "_".
     ''' </summary>
     Private Sub load_CS_interface_plugin(ByVal path2plugin As String, ByVal installPath As String, ByVal version As String)
         Dim uid As String = readINI("GENERAL", "UID", path2plugin, "000")

@@ -461,8 +461,8 @@ Public Class Tray
             bw.WorkerSupportsCancellation = True
             AddHandler bw.DoWork, AddressOf bw_processOnAppClose
 
-            ' Cleaning from the menu reuses the on-close worker with deleteNow True. minutes stays 0 because
-            ' the clean text does not use it.
+            ' Cleaning from the menu reuses the on-close worker with deleteNow True. minutes stays 0
+            ' because the clean text does not use it.
             Dim args = New ArgumentType()
             args.pluginPath = plugin
             args.deleteNow = True
